@@ -1,0 +1,41 @@
+Imports System.Reflection
+
+Namespace GlobalVariablesNamespace
+Public Module GlobalVariables
+#Region "Raise event if the property was changed"
+    Private Event PropertyChanged As PropertyChangedHandler
+
+    ''' <summary>
+    ''' The ByRef argument is the stored field, and it receives value only on a change. No event is
+    ''' raised here.
+    ''' </summary>
+    Friend Function SetIfChanged(Of T)(value As T, ByRef newValue As T) As Boolean
+        If value Is Nothing And newValue Is Nothing Then
+            'they are the same
+            Return False
+        ElseIf value Is Nothing And Not newValue Is Nothing Then
+            newValue = value
+            Return True
+        ElseIf Not value.Equals(newValue) Then
+            newValue = value
+            Return True
+        End If
+        Return False
+    End Function
+
+    Friend Sub SubscribeToPropertyChanged(callback As Action(Of String, Object))
+        ' Each call adds a new wrapper, so a callback subscribed twice runs twice per
+        ' notification.
+        AddHandler PropertyChanged, Sub(name, value) callback(name, value)
+    End Sub
+
+    Friend Sub ForceNotifyPropertyChanged(propertyName As String)
+        ' A name that is unknown or not static on this module raises nothing and reports no error.
+        Dim p = GetType(GlobalVariables).GetProperty(propertyName, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static)
+        If Not p Is Nothing Then RaiseEvent PropertyChanged(propertyName, p.GetValue(Nothing))
+    End Sub
+
+    Private Delegate Sub PropertyChangedHandler(propertyName As String, propertyValue As Object)
+#End Region
+End Module
+End Namespace
