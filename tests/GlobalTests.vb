@@ -19,4 +19,21 @@ Public Class GlobalTests
         Assert.True(SetIfChanged(Nothing, field))
         Assert.Null(field)
     End Sub
+
+    <Fact>
+    Public Sub PriceChangesReachSubscribers()
+        Dim records As New List(Of (String, Object))
+        SubscribeToPropertyChanged(Sub(name, value) records.Add((name, value)))
+        Dim minPrice = GlobalVariables.MinPrice + 1
+        GlobalVariables.MinPrice = minPrice
+        Assert.Equal({("MinPrice", CObj(minPrice))}, records)
+        GlobalVariables.MinPrice = minPrice
+        Assert.Single(records)
+        GlobalVariables.MaxPrice += 1
+        records.Clear()
+        ForceNotifyPropertyChanged("MaxPrice")
+        Assert.Equal({("MaxPrice", CObj(GlobalVariables.MaxPrice))}, records)
+        ForceNotifyPropertyChanged("NoSuchName")
+        Assert.Single(records)
+    End Sub
 End Class

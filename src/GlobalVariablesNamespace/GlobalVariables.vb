@@ -2,6 +2,27 @@ Imports System.Reflection
 
 Namespace GlobalVariablesNamespace
 Public Module GlobalVariables
+    Private _MinPrice As Integer
+    Private _MaxPrice As Integer
+
+    Public Property MinPrice As Integer
+        Get
+            Return _MinPrice
+        End Get
+        Set(value As Integer)
+            If SetIfChanged(value, _MinPrice) Then RaiseEvent PropertyChanged(NameOf(MinPrice), value)
+        End Set
+    End Property
+
+    Public Property MaxPrice As Integer
+        Get
+            Return _MaxPrice
+        End Get
+        Set(value As Integer)
+            If SetIfChanged(value, _MaxPrice) Then RaiseEvent PropertyChanged(NameOf(MaxPrice), value)
+        End Set
+    End Property
+
 #Region "Raise event if the property was changed"
     Private Event PropertyChanged As PropertyChangedHandler
 
