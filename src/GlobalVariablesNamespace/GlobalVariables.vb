@@ -30,15 +30,15 @@ Public Module GlobalVariables
     ''' The ByRef argument is the stored field, and it receives value only on a change. No event is
     ''' raised here.
     ''' </summary>
-    Friend Function SetIfChanged(Of T)(value As T, ByRef newValue As T) As Boolean
-        If value Is Nothing And newValue Is Nothing Then
+    Friend Function SetIfChanged(Of T)(value As T, ByRef field As T) As Boolean
+        If value Is Nothing And field Is Nothing Then
             'they are the same
             Return False
-        ElseIf value Is Nothing And Not newValue Is Nothing Then
-            newValue = value
+        ElseIf value Is Nothing And Not field Is Nothing Then
+            field = value
             Return True
-        ElseIf Not value.Equals(newValue) Then
-            newValue = value
+        ElseIf Not value.Equals(field) Then
+            field = value
             Return True
         End If
         Return False
